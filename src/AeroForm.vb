@@ -452,6 +452,7 @@ Public Class AeroForm
         Public Event ColorChanged()
         Public Sub New()
             Dim cp As New CreateParams
+            cp.Caption = ""
             ' Default CreateParams make an invisible top-level window, which still receives the
             ' broadcast DWM messages.
             CreateHandle(cp)
