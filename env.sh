@@ -1,6 +1,5 @@
-# Sourced by start.sh and test.sh: builds the dwmapi and IP address stand-ins and starts the
-# latter as the program's HTTP proxy; it stops when the calling script ends.
-cd "$(dirname "${BASH_SOURCE[0]}")"
+# Sourced by start.sh and test.sh after their builds: builds the dwmapi and IP address stand-ins
+# and starts the latter as the program's HTTP proxy; it stops when the calling script ends.
 IP_SERVICE_PORT=${IP_SERVICE_PORT:-8765}
 gcc -shared -fPIC -o stubs/dwmapi/libdwmapi.so stubs/dwmapi/dwmapi.c
 dotnet build -v q -nologo stubs/IpService/IpService.vbproj >/dev/null
