@@ -4,6 +4,9 @@ Friend Module FormDriver
     ' The form that My.Application's OnCreateMainForm takes from My.Forms, shown, so that its Load
     ' has run.
     Function ShowForm() As AeroForm
+        ' Load never closes its response, so each form holds a connection to the IP address
+        ' stand-in; the program makes one, the tests many more than the default limit of two.
+        Net.ServicePointManager.DefaultConnectionLimit = 1000
         Dim form As AeroForm = Global.IP_Address_Fetcher.My.MyProject.Forms.AeroForm
         form.Show()
         Application.DoEvents()

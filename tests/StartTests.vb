@@ -12,11 +12,9 @@ Public Class StartTests
         Dim app As Object = Global.IP_Address_Fetcher.My.MyProject.Application
         Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
         app.GetType().GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
-        Form = app.GetType().GetProperty("MainForm", flags).GetValue(app)
-        Assert.Same(Global.IP_Address_Fetcher.My.MyProject.Forms.AeroForm, Form)
-
-        Form.Show()
-        Application.DoEvents()
+        Dim main As Form = app.GetType().GetProperty("MainForm", flags).GetValue(app)
+        Form = ShowForm()
+        Assert.Same(main, Form)
         Assert.True(Form.Visible)
         Assert.True(Form.Label3.Visible)
         Assert.NotEqual("", Form.Label3.Text)
