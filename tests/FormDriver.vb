@@ -43,3 +43,15 @@ Friend Module FormDriver
     End Function
 
 End Module
+
+' A test of the form: it disposes the form it showed.
+Public MustInherit Class FormTest
+    Implements IDisposable
+
+    Protected Form As AeroForm
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        Form?.Dispose()
+    End Sub
+
+End Class

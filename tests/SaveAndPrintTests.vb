@@ -1,9 +1,7 @@
 Imports System.IO
 
 Public Class SaveAndPrintTests
-    Implements IDisposable
-
-    Private Form As AeroForm
+    Inherits FormTest
     Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
     ' Clicks the button or the menu item and answers the Save dialog as a person would: types the
@@ -58,8 +56,8 @@ Public Class SaveAndPrintTests
         End Using
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form?.Dispose()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Directory.Delete(Folder, True)
     End Sub
 

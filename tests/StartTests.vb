@@ -3,9 +3,7 @@ Imports System.Net
 Imports System.Reflection
 
 Public Class StartTests
-    Implements IDisposable
-
-    Private Form As AeroForm
+    Inherits FormTest
 
     <Fact>
     Public Sub StartShowsTheMainFormWithReadableCaptions()
@@ -51,10 +49,6 @@ Public Class StartTests
         End Try
         Assert.Equal(1, boxes.Count)
         Assert.Equal("IP ADDRESS", Form.Label3.Text)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Form?.Dispose()
     End Sub
 
 End Class
