@@ -2,6 +2,7 @@ Imports System.IO
 
 Public Class SaveAndPrintTests
     Inherits FormTest
+
     Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
     ' Clicks the button or the menu item and answers the Save dialog as a person would: types the
@@ -19,8 +20,9 @@ Public Class SaveAndPrintTests
     Public Sub SaveWritesTheAddressToTheChosenFile(throughMenu As Boolean)
         Dim file As String = Path.Combine(Folder, "ip.txt")
         Save(throughMenu, file, "Return")
-        Assert.Equal(Form.RichTextBox1.Text, IO.File.ReadAllText(file))
-        Assert.Contains("127.0.0.1", IO.File.ReadAllText(file))
+        Dim saved As String = IO.File.ReadAllText(file)
+        Assert.Equal(Form.RichTextBox1.Text, saved)
+        Assert.Contains("127.0.0.1", saved)
     End Sub
 
     <Fact>
